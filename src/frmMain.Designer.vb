@@ -2,7 +2,7 @@ Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
 	'Form overrides dispose to clean up the component list.
-	Protected Overloads Overrides Sub dispose(ByVal Disposing As Boolean)
+	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
 		If Disposing Then
 			If Not components Is Nothing Then
 				components.Dispose()
